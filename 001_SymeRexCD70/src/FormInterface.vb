@@ -273,9 +273,9 @@ Public Class FormInterface
     End Function
 
     ''' <summary>
-    ''' The two trailing bytes are added together, not combined into a 16-bit value, and must equal
-    ''' the sum of all preceding bytes. Example: for 16 00 08 00 06 17 00 3B, 0x16+0x08+0x06+0x17 =
-    ''' 0x3B and 0x00+0x3B = 0x3B, so it passes.
+    ''' The two trailing bytes, read as one 16-bit value with the high byte first, must equal the
+    ''' sum of all preceding bytes. Example: for 16 00 08 00 06 17 00 3B, 0x16+0x08+0x06+0x17 =
+    ''' 0x3B and 0x00 * 256 + 0x3B = 0x3B, so it passes.
     ''' </summary>
     Private Function VerificaBCC(ByVal comBuffer() As Byte) As Boolean
         Dim i As Integer, LenTrame As Integer
@@ -287,7 +287,7 @@ Public Class FormInterface
         POS_B = comBuffer.Length                    'Último Byte
         bcc1 = comBuffer(POS_A - 1)
         bcc2 = comBuffer(POS_B - 1)
-        bcc = bcc1 + bcc2
+        bcc = bcc1 * 256 + bcc2
         '--Verifica el contenido-----------------------
         Dim sum As Integer = 0
         While i < LenTrame
