@@ -50,7 +50,6 @@ Partial Class AboutBox
         '
         'ButtonOK
         '
-        Me.ButtonOK.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButtonOK.Location = New System.Drawing.Point(197, 96)
         Me.ButtonOK.Name = "ButtonOK"
         Me.ButtonOK.Size = New System.Drawing.Size(75, 23)
