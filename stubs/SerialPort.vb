@@ -49,7 +49,6 @@ Namespace Global.System.IO.Ports
 
         Public Sub Close()
             If Lectura Is Nothing Then Exit Sub
-            Lectura.Dispose()
             Escritura.Dispose()
             Lectura = Nothing
             Escritura = Nothing
@@ -87,7 +86,9 @@ Namespace Global.System.IO.Ports
             End SyncLock
         End Function
 
-        ' Runs until the device file ends or is closed, raising DataReceived for each chunk read.
+        ' Runs until the device file ends or gives data after the port is closed, raising DataReceived
+        ' for each chunk read, then closes its own stream: Close leaves it open, because a descriptor
+        ' freed under a blocked Read could be given to the next port opened and read here.
         Private Sub Leer(ByVal Flujo As Object)
             Dim Bloque(255) As Byte
             Try
@@ -102,6 +103,8 @@ Namespace Global.System.IO.Ports
                     RaiseEvent DataReceived(Me, Nothing)
                 Loop
             Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ObjectDisposedException
+            Finally
+                CType(Flujo, FileStream).Dispose()
             End Try
         End Sub
 
