@@ -102,7 +102,7 @@ Namespace Global.System.IO.Ports
                     End SyncLock
                     RaiseEvent DataReceived(Me, Nothing)
                 Loop
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is ObjectDisposedException
+            Catch ex As IOException
             Finally
                 CType(Flujo, FileStream).Dispose()
             End Try
