@@ -54,6 +54,17 @@ Public Class FormInterfaceTests
     End Sub
 
     <Fact>
+    Public Sub ReplyCompletedOnTheSerialThreadDoesNotWaitForTheWindow()
+        Using Answers As New Dialogs, Form As FormInterface = Loaded()
+            CallPrivate(Form, "DataSend", "160007FF050121", 8)
+            Dim Serie As New Threading.Thread(Sub() Array.ForEach(Reply(Identificacion), Sub(b) CallPrivate(Form, "Trt_Trame", b)))
+            Serie.Start()
+            Assert.True(Serie.Join(2000))
+            Assert.True(WaitFor(Function() Member(Of Panel)(Form, "PanelControl").Controls.Contains(Panel(Form))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnotherModelShowsNoPanelAndWaitsForTheNextPort()
         Using Answers As New Dialogs, Form As FormInterface = Loaded()
             CallPrivate(Form, "UpdateControls", Reply("160008000610"))

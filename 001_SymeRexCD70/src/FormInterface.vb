@@ -245,10 +245,11 @@ Public Class FormInterface
         '-------------------------------------------------------
         If ByteActual = BytesRespuesta Then             'Ya ha llegado la trama completa
             ByteActual = 0
-            ' DataReceived runs off the UI thread, so the reply is marshalled with a blocking
-            ' Invoke. A reply completed on the UI thread would not be dispatched.
+            ' DataReceived runs off the UI thread, so the reply is posted to it without waiting:
+            ' the UI thread may be closing the port, which waits for this event to return. A reply
+            ' completed on the UI thread would not be dispatched.
             If InvokeRequired Then                      'Permite ejecutarse en otro hilo
-                Invoke(New _affiche_Hexa(AddressOf Affiche_Hexa), Cadena)
+                BeginInvoke(New _affiche_Hexa(AddressOf Affiche_Hexa), Cadena)
             End If
             Cadena = ""                                 'Cadena de Entrada
         End If
