@@ -104,6 +104,8 @@ Module Program
         Dim bcc As Integer = Suma(Respuesta.ToArray(), Respuesta.Count)
         Respuesta.Add(CByte(bcc \ 256))
         Respuesta.Add(CByte(bcc Mod 256))
+        ' Answers at the module's line pace: ten bits a byte at 115,200 baud, in whole milliseconds.
+        Thread.Sleep(CInt(Math.Ceiling(Respuesta.Count * 10 / 115.2)))
         Salida.Write(Respuesta.ToArray(), 0, Respuesta.Count)
         Salida.Flush()
         Mostrar("Sent:     ", Respuesta.ToArray())
