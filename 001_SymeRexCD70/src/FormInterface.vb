@@ -451,11 +451,10 @@ Public Class FormInterface
         ' Parity is tested before spaces are stripped, so spaced input needs a space after every
         ' byte, as ByteToHex writes it. Odd length returns Nothing.
         If msg.Length Mod 2 = 0 Then
-            _msg = msg                                '----------
             _msg = msg.Replace(" ", "")               'Delete spaces
             comBuffer = New Byte(CInt((_msg.Length / 2) - 1)) {}
             For i As Integer = 0 To _msg.Length - 1 Step 2
-                comBuffer(CInt(i / 2)) = CByte(Convert.ToByte(_msg.Substring(i, 2), 16)) 'extract the two hexadecimal digits of each byte and converted into byte
+                comBuffer(CInt(i / 2)) = Convert.ToByte(_msg.Substring(i, 2), 16) 'extract the two hexadecimal digits of each byte and converted into byte
             Next
             write = True
             Return comBuffer
@@ -517,7 +516,6 @@ Public Class FormInterface
             ContaReg = 0
         End If
         ContaReg = ContaReg + 1
-        Dim data As String = "16 00 08 00 06 11 00 35  "
         If _type = MessageType.Incoming Then                  'Incoming Message
             _displayWindow.AppendText("Incoming Message: " & _msg)
         End If
