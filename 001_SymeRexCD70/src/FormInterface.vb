@@ -482,8 +482,8 @@ Public Class FormInterface
         If CheckBoxViewerDisplay.Checked Then
             _type = type
             _msg = ByteToHex(Message)
-            _msg += "" & Environment.NewLine & ""       'Continue to add character Hexadecimal
-            DisplayData(MessageType.Incoming, ByteToHex(Message) & "" & Environment.NewLine & "")
+            _msg += Environment.NewLine                 'Continue to add character Hexadecimal
+            DisplayData(MessageType.Incoming, ByteToHex(Message) & Environment.NewLine)
         End If
     End Sub
 
@@ -491,8 +491,8 @@ Public Class FormInterface
         If CheckBoxViewerDisplay.Checked Then
             _type = type
             _msg = Message
-            _msg += "" & Environment.NewLine & ""          'Display ASCII
-            DisplayData(MessageType.Outgoing, Message & "" & Environment.NewLine & "")
+            _msg += Environment.NewLine                    'Display ASCII
+            DisplayData(MessageType.Outgoing, Message & Environment.NewLine)
         End If
     End Sub
     ''' <summary>
