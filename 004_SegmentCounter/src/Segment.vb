@@ -92,13 +92,11 @@ Public Class Segment
 
         ' Affiche le chiffre (c'est un vrai bricolage...)
         Dim poly(5) As Point
-        Dim Decalage As Integer
         For i As Integer = 0 To 6
             If (digits(_digit, i) = 1) Then
                 ' All six points are rewritten before each draw, so one array serves every
                 ' segment.
                 For j As Integer = 0 To 5
-                    Decalage = CInt(G.ClipBounds.Width - ((sx * _EchelleX)))
                     ' Half the spare width is added to centre the digit: in the example above,
                     ' (100 - 50) / 2 = 25 pixels on the left. Only the clip size is used, not its
                     ' X and Y, so the clip is expected to start at the origin.
