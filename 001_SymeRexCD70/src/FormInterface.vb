@@ -182,8 +182,6 @@ Public Class FormInterface
     ''' </summary>
     Private Sub DataSend(ByRef TrameHexBytes As String, ByRef NumBytesReturned As Integer)
         Dim BytesA_Enviar() As Byte
-        Dim offset As Integer
-        Dim Largo As Integer
 
         Label9.Text = TrameHexBytes             'Cadena que se va a enviar
 
@@ -193,9 +191,7 @@ Public Class FormInterface
 
         Try
             BytesA_Enviar = HexToByte(TrameHexBytes)
-            offset = 0
-            Largo = BytesA_Enviar.Length
-            SerialPort.Write(BytesA_Enviar, offset, Largo)
+            SerialPort.Write(BytesA_Enviar, 0, BytesA_Enviar.Length)
             ByteMessageDisplay(MessageType.Outgoing, BytesA_Enviar)  'Display on the window
 
         Catch ex As Exception                                '------------------------
