@@ -64,7 +64,7 @@ Public Class FormInterface
     End Sub
 
     Private Sub FormInterface_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim NumPorts As Integer, i As Integer
+        Dim i As Integer
         'Configuration del Form-------------------------------------
         Me.Width = 660
         Me.Height = 540
@@ -73,8 +73,7 @@ Public Class FormInterface
         _displayWindow = rtbDisplay                 'Initialize with the default port of RichTextBox
         rtbDisplay.Visible = False
         Ports = SerialPort.GetPortNames()           'Display ports disponibles
-        NumPorts = SerialPort.GetPortNames.Length()
-        If NumPorts > 0 Then
+        If Ports.Length > 0 Then
             '-------------Mensage del Puerto detectado----------------------------
             For i = 0 To Ports.Length - 1
                 StringMessageDisplay(MessageType.Normal, "Detected port: " & Ports(i))
