@@ -574,7 +574,6 @@ Public Class FormInterface
         Dim bcc As Integer
         Dim Cadena As String
         Dim micadena(4) As Byte
-        Dim comBuffer() As Byte
         Dim ini As Integer
         '------Cargando los elementos de la cadena-------------
         micadena(0) = Convert.ToByte("16", 16)
@@ -582,12 +581,11 @@ Public Class FormInterface
         micadena(2) = Convert.ToByte("07", 16)
         micadena(3) = Convert.ToByte("FF", 16)
         micadena(4) = Convert.ToByte("1C", 16)
-        comBuffer = micadena
         '------------------------------------------
         ini = 0
         bcc = 0
-        While ini < comBuffer.Length
-            bcc += comBuffer(ini)
+        While ini < micadena.Length
+            bcc += micadena(ini)
             ini = ini + 1
         End While
         Cadena = Hex(bcc)
